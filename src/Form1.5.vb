@@ -1,0 +1,320 @@
+Imports System.IO
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Lists the matching files from each folder below in lstLog, appends the same lines to Log and
+    ''' adds each file's size in bytes to i. Folders that do not exist are skipped, except the
+    ''' system temp folder.
+    ''' </summary>
+    Private Sub ScanOther()
+        ' Only the list is cleared here; Log and i keep whatever earlier calls added.
+        lstLog.Items.Clear()
+        ' Downloads directory
+        If Directory.Exists(Documents & "\Downloads") Then
+            ' GetFiles runs outside the Try, so a failure while listing a folder leaves ScanOther
+            ' and none of the later folders are scanned. "*.*" matches every file, including those
+            ' without an extension.
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+    Documents & "\Downloads", _
+    FileIO.SearchOption.SearchAllSubDirectories, "*.*")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    ' `/` divides as Double and CInt rounds halves to even, so 1536 bytes shows as
+                    ' 2KB, 2560 also as 2KB, and any file under 512 bytes as 0KB. Every block
+                    ' below uses the same rounding.
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    ' Each entry starts with a line break, so Log begins with an empty line when
+                    ' it was empty before.
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    ' i adds raw bytes rather than the rounded KB, so the total can differ from
+                    ' the sum of the listed sizes.
+                    i = i + fln
+                Catch ex As Exception
+                    ' On a failure the message goes to the list only, and the file is neither
+                    ' written to Log nor counted in i.
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+        ' The eleven steps of 5 and three of 15 in this method add up to 100.
+        progBar.Increment(5)
+        '*.log in temp directory
+        If My.Computer.FileSystem.DirectoryExists(Drive & "\temp") Then
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+    Drive & "\temp\", _
+    FileIO.SearchOption.SearchAllSubDirectories, "*.log")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    i = i + fln
+                Catch ex As Exception
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+        progBar.Increment(5)
+        '*.txt in temp directory
+        If My.Computer.FileSystem.DirectoryExists(Drive & "\temp") Then
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+    Drive & "\temp\", _
+    FileIO.SearchOption.SearchAllSubDirectories, "*.txt")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    i = i + fln
+                Catch ex As Exception
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+        progBar.Increment(5)
+        ' Unlike the other blocks, this one has no existence check, so a missing temp folder
+        ' throws out of ScanOther here.
+        For Each File As String In My.Computer.FileSystem.GetFiles( _
+    My.Computer.FileSystem.SpecialDirectories.Temp, _
+    FileIO.SearchOption.SearchAllSubDirectories, "*.txt")
+            Try
+                fname = File
+                fln = FileLen(Trim(fname))
+                result = CInt(fln / 1024) & "KB"
+                lstLog.Items.Add(File & "   Size :      " & result)
+                Log = Log & vbNewLine & File & "   Size :      " & result
+                i = i + fln
+            Catch ex As Exception
+                Exception = ex.Message
+                lstLog.Items.Add(Exception)
+                Continue For
+            End Try
+        Next
+        progBar.Increment(5)
+        If My.Computer.FileSystem.DirectoryExists(Drive & "\temp") Then
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+    Drive & "\temp\", _
+    FileIO.SearchOption.SearchAllSubDirectories, "*.tmp")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    i = i + fln
+                Catch ex As Exception
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+        progBar.Increment(5)
+        If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\") Then
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+    Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\", _
+    FileIO.SearchOption.SearchAllSubDirectories, "*.tmp")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    i = i + fln
+                Catch ex As Exception
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+        progBar.Increment(5)
+        If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\") Then
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+    Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\", _
+    FileIO.SearchOption.SearchAllSubDirectories, "*.log")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    i = i + fln
+                Catch ex As Exception
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+        progBar.Increment(5)
+        If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\") Then
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+    Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\", _
+    FileIO.SearchOption.SearchAllSubDirectories, "*.txt")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    i = i + fln
+                Catch ex As Exception
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+        progBar.Increment(5)
+        If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Roaming\Microsoft\Windows\Cookies\") Then
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+    Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Roaming\Microsoft\Windows\Cookies\", _
+    FileIO.SearchOption.SearchAllSubDirectories, "*.txt")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    i = i + fln
+                Catch ex As Exception
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+        progBar.Increment(15)
+        ' Names ending in log8.txt inside Local\Temp also match the earlier .txt block on that
+        ' folder, so those files are counted twice.
+        If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\") Then
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+        Drive & "\Users\" & My.Settings.Name & "\AppData\Local\", _
+        FileIO.SearchOption.SearchAllSubDirectories, "*log8.txt")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    i = i + fln
+                Catch ex As Exception
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+        progBar.Increment(15)
+        ' AppData\Local contains AppData\Local\Temp, so .log files there were already found above
+        ' and are listed and added to i a second time.
+        If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\") Then
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+        Drive & "\Users\" & My.Settings.Name & "\AppData\Local\", _
+        FileIO.SearchOption.SearchAllSubDirectories, "*.log")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    i = i + fln
+                Catch ex As Exception
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+        progBar.Increment(5)
+        If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Roaming\Microsoft\Windows\Recent") Then
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+        Drive & "\Users\" & My.Settings.Name & "\AppData\Roaming\Microsoft\Windows\Recent", _
+        FileIO.SearchOption.SearchAllSubDirectories, "*.*")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    i = i + fln
+                Catch ex As Exception
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+        progBar.Increment(5)
+        If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Roaming\Microsoft\Office\Recent") Then
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+        Drive & "\Users\" & My.Settings.Name & "\AppData\Roaming\Microsoft\Office\Recent", _
+        FileIO.SearchOption.SearchAllSubDirectories, "*.*")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    i = i + fln
+                Catch ex As Exception
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+        progBar.Increment(15)
+        If My.Computer.FileSystem.DirectoryExists(Drive & Path) Then
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+        Drive & Path, _
+        FileIO.SearchOption.SearchAllSubDirectories, "*.log")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    i = i + fln
+                Catch ex As Exception
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+        progBar.Increment(5)
+        If My.Computer.FileSystem.DirectoryExists(Drive & Path) Then
+            For Each File As String In My.Computer.FileSystem.GetFiles( _
+        Drive & Path, _
+        FileIO.SearchOption.SearchAllSubDirectories, "*log*.txt")
+                Try
+                    fname = File
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+                    lstLog.Items.Add(File & "   Size :      " & result)
+                    Log = Log & vbNewLine & File & "   Size :      " & result
+                    i = i + fln
+                Catch ex As Exception
+                    Exception = ex.Message
+                    lstLog.Items.Add(Exception)
+                    Continue For
+                End Try
+            Next
+        End If
+    End Sub
+
+End Class
