@@ -25,12 +25,16 @@ Partial Public Class Form1
         progBar.Visible = True
         progBar.Value = 0
         ' Only XP uses the "Documents and Settings" profile layout that Clean expects, so every
-        ' other version goes to CleanOther.
-        If My.Computer.Info.OSFullName.Contains("XP") Then
-            Clean()
-        Else
-            CleanOther()
-        End If
+        ' other version goes to CleanOther. A clean routine that throws shows Fail's pictures.
+        Try
+            If My.Computer.Info.OSFullName.Contains("XP") Then
+                Clean()
+            Else
+                CleanOther()
+            End If
+        Catch ex As Exception
+            Fail()
+        End Try
     End Sub
 
     ''' <summary>

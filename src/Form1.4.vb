@@ -325,7 +325,6 @@ Partial Public Class Form1
             Call ScanOther()
         End If
 
-        Call Scan()
         progBar.Visible = False
         lblDone.Visible = True
         cmdLog.Visible = True

@@ -278,9 +278,9 @@ Partial Public Class Form1
             Next
         End If
         progBar.Increment(15)
-        If My.Computer.FileSystem.DirectoryExists(Drive & Path) Then
+        If My.Computer.FileSystem.DirectoryExists(Path) Then
             For Each File As String In My.Computer.FileSystem.GetFiles( _
-        Drive & Path, _
+        Path, _
         FileIO.SearchOption.SearchAllSubDirectories, "*.log")
                 Try
                     fname = File
@@ -297,9 +297,9 @@ Partial Public Class Form1
             Next
         End If
         progBar.Increment(5)
-        If My.Computer.FileSystem.DirectoryExists(Drive & Path) Then
+        If My.Computer.FileSystem.DirectoryExists(Path) Then
             For Each File As String In My.Computer.FileSystem.GetFiles( _
-        Drive & Path, _
+        Path, _
         FileIO.SearchOption.SearchAllSubDirectories, "*log*.txt")
                 Try
                     fname = File
@@ -315,6 +315,57 @@ Partial Public Class Form1
                 End Try
             Next
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The XP counterpart of ScanOther: lists, without deleting, each file that Clean's XP routines
+    ''' delete, and writes it to lstLog, Log and i as ScanOther does. Folders that do not exist are
+    ''' skipped.
+    ''' </summary>
+    Private Sub Scan()
+        lstLog.Items.Clear()
+        Dim user As String = Drive & "Documents and Settings\" & My.Settings.Name
+        Dim allUsers As String = Drive & "Documents and Settings\All Users\Application Data\"
+        Dim top As FileIO.SearchOption = FileIO.SearchOption.SearchTopLevelOnly
+        Dim all As FileIO.SearchOption = FileIO.SearchOption.SearchAllSubDirectories
+        ' Folder, search depth and pattern of CleanTmp_Click, CleanApp_Click, CleanDownloads_Click,
+        ' CleanRecent_Click, CleanOffice_Click, CleanLogs_click, CleanWeb_Click and CleanCook_Click.
+        ' The wbem Logs folder holds the two wbem logs that CleanTmp_Click deletes by name.
+        Dim folders(,) As Object = { _
+            {Drive & "WINDOWS\", top, "setupapi.log"}, _
+            {Drive & "WINDOWS\Debug\UserMode\", top, "userenv.log"}, _
+            {Drive & "WINDOWS\System32\wbem\Logs\", top, "*.log"}, _
+            {Drive & "WINDOWS\TEMP\", top, "*.log"}, _
+            {Drive & "WINDOWS\TEMP\", top, "*log*.txt"}, _
+            {My.Computer.FileSystem.SpecialDirectories.Temp, all, "*.log"}, _
+            {allUsers, all, "*.log"}, {allUsers, all, "*.tmp"}, {allUsers, all, "*log*.txt"}, _
+            {allUsers & "Macromedia\Flash Player", all, "*.sol"}, _
+            {Documents & "\Downloads", all, "*.*"}, _
+            {user & "\Recent", all, "*"}, _
+            {user & "\Application Data\Microsoft\Office\Recent\", all, "*"}, _
+            {Path, all, "*.log"}, {Path, all, "*log*.txt"}, _
+            {user & "\Local Settings\Temporary Internet Files\Content.IE5\", all, "*.*"}, _
+            {user & "\Cookies\", all, "*"}}
+        For n As Integer = 0 To folders.GetUpperBound(0)
+            If My.Computer.FileSystem.DirectoryExists(folders(n, 0)) Then
+                For Each File As String In My.Computer.FileSystem.GetFiles( _
+        folders(n, 0), folders(n, 1), CStr(folders(n, 2)))
+                    Try
+                        fname = File
+                        fln = FileLen(Trim(fname))
+                        result = CInt(fln / 1024) & "KB"
+                        lstLog.Items.Add(File & "   Size :      " & result)
+                        Log = Log & vbNewLine & File & "   Size :      " & result
+                        i = i + fln
+                    Catch ex As Exception
+                        Exception = ex.Message
+                        lstLog.Items.Add(Exception)
+                        Continue For
+                    End Try
+                Next
+            End If
+            progBar.Value = (n + 1) * 100 \ (folders.GetUpperBound(0) + 1)
+        Next
     End Sub
 
 End Class

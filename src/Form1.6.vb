@@ -36,11 +36,11 @@ Partial Public Class Form1
     Private Sub CleanApp_Click()
 
 
-        If Directory.Exists(Drive & " Documents and Settings\All Users\Application Data\") Then
+        If Directory.Exists(Drive & "Documents and Settings\All Users\Application Data\") Then
             ' GetFiles gathers the whole list before the loop starts, so deleting files inside the
             ' loop does not disturb the enumeration.
             For Each afile In My.Computer.FileSystem.GetFiles( _
-        Drive & " Documents and Settings\All Users\Application Data\", FileIO.SearchOption.SearchAllSubDirectories, "*.log")
+        Drive & "Documents and Settings\All Users\Application Data\", FileIO.SearchOption.SearchAllSubDirectories, "*.log")
                 Try
                     fname = afile
                     fln = FileLen(Trim(fname))
@@ -68,9 +68,9 @@ Partial Public Class Form1
 
         ' This is a second pass over the same folder with a different pattern. A file matched by
         ' an earlier pass is already gone.
-        If Directory.Exists(Drive & " Documents and Settings\All Users\Application Data\") Then
+        If Directory.Exists(Drive & "Documents and Settings\All Users\Application Data\") Then
             For Each afile In My.Computer.FileSystem.GetFiles( _
-        Drive & " Documents and Settings\All Users\Application Data\", FileIO.SearchOption.SearchAllSubDirectories, "*.tmp")
+        Drive & "Documents and Settings\All Users\Application Data\", FileIO.SearchOption.SearchAllSubDirectories, "*.tmp")
                 Try
                     fname = afile
                     fln = FileLen(Trim(fname))
@@ -91,9 +91,9 @@ Partial Public Class Form1
 
 
         ' "*log*.txt" matches .txt files whose name contains "log" anywhere.
-        If Directory.Exists(Drive & " Documents and Settings\All Users\Application Data\") Then
+        If Directory.Exists(Drive & "Documents and Settings\All Users\Application Data\") Then
             For Each afile In My.Computer.FileSystem.GetFiles( _
-        Drive & " Documents and Settings\All Users\Application Data\", FileIO.SearchOption.SearchAllSubDirectories, "*log*.txt")
+        Drive & "Documents and Settings\All Users\Application Data\", FileIO.SearchOption.SearchAllSubDirectories, "*log*.txt")
                 Try
                     fname = afile
                     fln = FileLen(Trim(fname))
@@ -114,9 +114,9 @@ Partial Public Class Form1
 
 
         ' Only .sol files under this Flash Player folder are removed here.
-        If Directory.Exists(Drive & " Documents and Settings\All Users\Application Data\Macromedia\Flash Player") Then
+        If Directory.Exists(Drive & "Documents and Settings\All Users\Application Data\Macromedia\Flash Player") Then
 
-            For Each aFile In My.Computer.FileSystem.GetFiles(Drive & " Documents and Settings\All Users\Application Data\Macromedia\Flash Player", _
+            For Each aFile In My.Computer.FileSystem.GetFiles(Drive & "Documents and Settings\All Users\Application Data\Macromedia\Flash Player", _
                 FileIO.SearchOption.SearchAllSubDirectories, "*.sol")
                 Try
                     fname = aFile
@@ -302,7 +302,7 @@ Partial Public Class Form1
 
 
             If clnLogs.Checked = True Then
-                CleanLogsOther()
+                CleanLogs_click()
                 progBar.Increment(20)
 
                 selectLogs = True
@@ -516,5 +516,54 @@ Partial Public Class Form1
                 End Try
             Next
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the files under folder that match pattern, including subfolders, the way each block of
+    ''' CleanTmpOther does. A missing folder is skipped.
+    ''' </summary>
+    Private Sub CleanFolderOther(ByVal folder As String, ByVal pattern As String)
+        If My.Computer.FileSystem.DirectoryExists(folder) Then
+            For Each afile In My.Computer.FileSystem.GetFiles(folder, FileIO.SearchOption.SearchAllSubDirectories, pattern)
+                Try
+                    fname = afile
+                    fln = FileLen(Trim(fname))
+                    result = CInt(fln / 1024) & "KB"
+
+                    lstLog.Items.Add(afile & "   Size :      " & result)
+                    Log = Log & vbNewLine & afile & "   Size :      " & result
+                    File.Delete(afile)
+                    totalsize = totalsize + fln
+
+                Catch ex As Exception
+                    Exception = ex.Message()
+                    lstLog.Items.Add(Exception)
+                End Try
+            Next
+        End If
+    End Sub
+
+    ' The folders and patterns below are those that ScanOther lists for each category.
+    Private Sub CleanAppOther()
+        CleanFolderOther(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\", "*log8.txt")
+        CleanFolderOther(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\", "*.log")
+    End Sub
+
+    Private Sub CleanCookOther()
+        CleanFolderOther(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Roaming\Microsoft\Windows\Cookies\", "*.txt")
+    End Sub
+
+    Private Sub CleanRecentOther()
+        CleanFolderOther(Drive & "\Users\" & My.Settings.Name & "\AppData\Roaming\Microsoft\Windows\Recent", "*.*")
+    End Sub
+
+    Private Sub CleanOfficeOther()
+        CleanFolderOther(Drive & "\Users\" & My.Settings.Name & "\AppData\Roaming\Microsoft\Office\Recent", "*.*")
+    End Sub
+
+    ' ScanOther has no web block: this is the folder that CleanWeb_Click cleans on XP, in the
+    ' profile layout of later versions.
+    Private Sub CleanWebOther()
+        CleanFolderOther(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Microsoft\Windows\Temporary Internet Files\", "*.*")
     End Sub
 End Class

@@ -20,6 +20,7 @@ Partial Public Class Form1
     Dim Drive As String
     Dim fname As String
     Dim i As Integer
+    Dim totalsize As Integer
     Dim Log As String
     Dim logsave As String
     Dim Exception As String
