@@ -187,6 +187,19 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub EmptyRecycleBinEmptiesTheTrash()
+        Dim trash = TrashFiles()
+        Directory.CreateDirectory(drive & "Documents and Settings/" & user)
+        LoadForm()
+        form.clnBin.Checked = True
+        Answer(AddressOf form.cmdClean.PerformClick)
+
+        Assert.All(trash, Sub(f) Assert.False(File.Exists(f)))
+        Assert.Empty(Directory.GetFileSystemEntries(home & "/.local/share/Trash/files"))
+        Assert.True(form.picBin.Visible)
+    End Sub
+
+    <Fact>
     Public Sub ScanListsWhatCleanDeletesAndDeletesNothing()
         ' ScanOther has no block for temporary Internet files.
         Dim files = OtherLayout().Where(Function(c) c.Key <> "Web").SelectMany(Function(c) c.Value).ToArray()
@@ -231,11 +244,10 @@ Public Class Form1Tests
         Dim files = XpFiles()
         LoadForm()
         form.clnAll.Checked = True
-        form.clnBin.Checked = False
         Invoke("Clean")
 
         AssertListedAndGone(files)
-        Assert.All(Pictures("").Take(8), Sub(p) Assert.True(p.Visible))
+        Assert.All(Pictures(""), Sub(p) Assert.True(p.Visible))
         Assert.Equal({"Clean Compleet"}, messages)
     End Sub
 End Class
