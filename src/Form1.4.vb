@@ -343,4 +343,14 @@ Partial Public Class Form1
         End If
     End Sub
 
+    ''' <summary>
+    ''' Saves the lines gathered in Log to a text file in the Documents folder and keeps its path in
+    ''' logsave.
+    ''' </summary>
+    Private Sub cmdLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLog.Click
+        logsave = Documents & "\CleanMe Log.txt"
+        My.Computer.FileSystem.WriteAllText(logsave, Log, False)
+        MsgBox("Log saved to " & logsave)
+    End Sub
+
 End Class

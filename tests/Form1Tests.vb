@@ -214,6 +214,18 @@ Public Class Form1Tests
         Assert.True(form.cmdLog.Visible)
     End Sub
 
+    <Fact>
+    Public Sub SaveLogWritesTheListedLines()
+        MakeFiles(home & "/Downloads/" & id & "/movie.avi")
+        LoadForm()
+        Answer(AddressOf form.cmdScan.PerformClick)
+        Dim line = form.lstLog.Items.Cast(Of String)().Single(Function(s) s.Contains("movie.avi"))
+        Answer(AddressOf form.cmdLog.PerformClick)
+
+        Assert.Contains(line, File.ReadAllText(home & "/CleanMe Log.txt"))
+        Assert.Equal({"Log saved to " & home & "\CleanMe Log.txt"}, messages)
+    End Sub
+
     ' The XP layout: Documents and Settings, WINDOWS and All Users' Application Data.
     Private Function XpFiles() As String()
         Dim profile = drive & "Documents and Settings/" & user & "/"
