@@ -26,14 +26,13 @@ Public Class Form1Tests
     End Sub
 
     ' A loaded form whose system drive is the scratch drive, as Form1_Load sets Drive and Path.
-    Private Function LoadForm() As Form1
+    Private Sub LoadForm()
         form = New Form1()
         Form1.DefInstance = form
         form.Show()
         GetType(Form1).GetField("Drive", Hidden).SetValue(form, drive)
         GetType(Form1).GetField("Path", Hidden).SetValue(form, drive & "\Program Files\")
-        Return form
-    End Function
+    End Sub
 
     ' Runs action and closes every message box it opens, keeping its text.
     Private Sub Answer(ByVal action As Action)
