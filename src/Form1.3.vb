@@ -24,6 +24,8 @@ Partial Public Class Form1
         cmdLog.Visible = False
         progBar.Visible = True
         progBar.Value = 0
+        i = 0
+        totalsize = 0
         ' Only XP uses the "Documents and Settings" profile layout that Clean expects, so every
         ' other version goes to CleanOther. A clean routine that throws shows Fail's pictures.
         Try

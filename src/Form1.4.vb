@@ -99,7 +99,7 @@ Partial Public Class Form1
             result = CInt(fln / 1024) & "KB" 'Converting Bytes to KB
             lstLog.Items.Add(Drive & "WINDOWS\setupapi.log" & "   Size :      " & result)
             i = i + fln
-            Log = Log & Drive + "WINDOWS\setupapi.log" & "   Size :      " & result
+            Log = Log & Chr(13) & Chr(10) & Drive + "WINDOWS\setupapi.log" & "   Size :      " & result
             File.Delete(Drive & "WINDOWS\setupapi.log")
         End If
 
@@ -110,7 +110,7 @@ Partial Public Class Form1
             result = CInt(fln / 1024) & "KB" 'Converting Bytes to KB
             lstLog.Items.Add(Drive & "WINDOWS\Debug\UserMode\userenv.log" & "   Size :      " & result)
             i = i + fln
-            Log = Log & Drive + "WINDOWS\Debug\UserMode\userenv.log" & "   Size :      " & result
+            Log = Log & Chr(13) & Chr(10) & Drive + "WINDOWS\Debug\UserMode\userenv.log" & "   Size :      " & result
             File.Delete(Drive & "WINDOWS\Debug\UserMode\userenv.log")
         End If
 
@@ -121,7 +121,7 @@ Partial Public Class Form1
             result = CInt(fln / 1024) & "KB" 'Converting Bytes to KB
             lstLog.Items.Add(Drive & "WINDOWS\system32\wbem\Logs\wbemess.log" & "   Size :      " & result)
             i = i + fln
-            Log = Log & Drive + "WINDOWS\system32\wbem\Logs\wbemess.log" & "   Size :      " & result
+            Log = Log & Chr(13) & Chr(10) & Drive + "WINDOWS\system32\wbem\Logs\wbemess.log" & "   Size :      " & result
             File.Delete(Drive & "WINDOWS\system32\wbem\Logs\wbemess.log")
         End If
 
@@ -132,7 +132,7 @@ Partial Public Class Form1
             result = CInt(fln / 1024) & "KB" 'Converting Bytes to KB
             lstLog.Items.Add(Drive & "WINDOWS\system32\wbem\Logs\wbemcore.log" & "   Size :      " & result)
             i = i + fln
-            Log = Log & Drive + "WINDOWS\system32\wbem\Logs\wbemcore.log" & "   Size :      " & result
+            Log = Log & Chr(13) & Chr(10) & Drive + "WINDOWS\system32\wbem\Logs\wbemcore.log" & "   Size :      " & result
             File.Delete(Drive & "WINDOWS\system32\wbem\Logs\wbemcore.log")
         End If
 
@@ -186,7 +186,7 @@ Partial Public Class Form1
 
         ' SpecialDirectories.Temp is the current user's temp folder. Unlike WINDOWS\TEMP above, it
         ' is searched including subfolders.
-        For Each foundfile As String In My.Computer.FileSystem.GetFiles(My.Computer.FileSystem.SpecialDirectories.Temp, FileIO.SearchOption.SearchAllSubDirectories, "*.log")
+        For Each foundfile As String In GetReadableFiles(My.Computer.FileSystem.SpecialDirectories.Temp, FileIO.SearchOption.SearchAllSubDirectories, "*.log")
             Try
                 fname = foundfile
                 fln = FileLen(Trim(fname))
@@ -318,7 +318,8 @@ Partial Public Class Form1
 
     Private Sub cmdScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdScan.Click
         ' The OS name decides the routine. An OSFullName containing "XP" selects Scan, and
-        ' anything else selects ScanOther.
+        ' anything else selects ScanOther. The total starts again from 0 on every scan.
+        i = 0
         If My.Computer.Info.OSFullName.Contains("XP") Then
             Call Scan()
         Else

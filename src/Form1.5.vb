@@ -9,7 +9,8 @@ Partial Public Class Form1
     ''' system temp folder.
     ''' </summary>
     Private Sub ScanOther()
-        ' Only the list is cleared here; Log and i keep whatever earlier calls added.
+        ' Only the list is cleared here; Log keeps whatever earlier calls added, and cmdScan_Click
+        ' has set i to 0.
         lstLog.Items.Clear()
         ' Downloads directory
         If Directory.Exists(Documents & "\Downloads") Then
@@ -84,9 +85,9 @@ Partial Public Class Form1
             Next
         End If
         progBar.Increment(5)
-        ' Unlike the other blocks, this one has no existence check, so a missing temp folder
-        ' throws out of ScanOther here.
-        For Each File As String In My.Computer.FileSystem.GetFiles( _
+        ' Unlike the other blocks, this one has no existence check; a missing temp folder puts
+        ' GetReadableFiles' error in the list.
+        For Each File As String In GetReadableFiles( _
     My.Computer.FileSystem.SpecialDirectories.Temp, _
     FileIO.SearchOption.SearchAllSubDirectories, "*.txt")
             Try
@@ -123,7 +124,7 @@ Partial Public Class Form1
         End If
         progBar.Increment(5)
         If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\") Then
-            For Each File As String In My.Computer.FileSystem.GetFiles( _
+            For Each File As String In GetReadableFiles( _
     Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\", _
     FileIO.SearchOption.SearchAllSubDirectories, "*.tmp")
                 Try
@@ -142,7 +143,7 @@ Partial Public Class Form1
         End If
         progBar.Increment(5)
         If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\") Then
-            For Each File As String In My.Computer.FileSystem.GetFiles( _
+            For Each File As String In GetReadableFiles( _
     Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\", _
     FileIO.SearchOption.SearchAllSubDirectories, "*.log")
                 Try
@@ -161,7 +162,7 @@ Partial Public Class Form1
         End If
         progBar.Increment(5)
         If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\") Then
-            For Each File As String In My.Computer.FileSystem.GetFiles( _
+            For Each File As String In GetReadableFiles( _
     Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\", _
     FileIO.SearchOption.SearchAllSubDirectories, "*.txt")
                 Try
@@ -179,9 +180,9 @@ Partial Public Class Form1
             Next
         End If
         progBar.Increment(5)
-        If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Roaming\Microsoft\Windows\Cookies\") Then
+        If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Roaming\Microsoft\Windows\Cookies\") Then
             For Each File As String In My.Computer.FileSystem.GetFiles( _
-    Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Roaming\Microsoft\Windows\Cookies\", _
+    Drive & "\Users\" & My.Settings.Name & "\AppData\Roaming\Microsoft\Windows\Cookies\", _
     FileIO.SearchOption.SearchAllSubDirectories, "*.txt")
                 Try
                     fname = File
@@ -198,16 +199,17 @@ Partial Public Class Form1
             Next
         End If
         progBar.Increment(15)
-        ' Names ending in log8.txt inside Local\Temp also match the earlier .txt block on that
-        ' folder, so those files are counted twice.
+        ' AppData\Local holds Local\Temp, whose files the blocks above have listed: a file whose line
+        ' is already in the list is not listed or counted again, here and in the next block.
         If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\") Then
-            For Each File As String In My.Computer.FileSystem.GetFiles( _
+            For Each File As String In GetReadableFiles( _
         Drive & "\Users\" & My.Settings.Name & "\AppData\Local\", _
         FileIO.SearchOption.SearchAllSubDirectories, "*log8.txt")
                 Try
                     fname = File
                     fln = FileLen(Trim(fname))
                     result = CInt(fln / 1024) & "KB"
+                    If lstLog.Items.Contains(File & "   Size :      " & result) Then Continue For
                     lstLog.Items.Add(File & "   Size :      " & result)
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
@@ -219,16 +221,15 @@ Partial Public Class Form1
             Next
         End If
         progBar.Increment(15)
-        ' AppData\Local contains AppData\Local\Temp, so .log files there were already found above
-        ' and are listed and added to i a second time.
         If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\") Then
-            For Each File As String In My.Computer.FileSystem.GetFiles( _
+            For Each File As String In GetReadableFiles( _
         Drive & "\Users\" & My.Settings.Name & "\AppData\Local\", _
         FileIO.SearchOption.SearchAllSubDirectories, "*.log")
                 Try
                     fname = File
                     fln = FileLen(Trim(fname))
                     result = CInt(fln / 1024) & "KB"
+                    If lstLog.Items.Contains(File & "   Size :      " & result) Then Continue For
                     lstLog.Items.Add(File & "   Size :      " & result)
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
@@ -348,7 +349,7 @@ Partial Public Class Form1
             {user & "\Cookies\", all, "*"}}
         For n As Integer = 0 To folders.GetUpperBound(0)
             If My.Computer.FileSystem.DirectoryExists(folders(n, 0)) Then
-                For Each File As String In My.Computer.FileSystem.GetFiles( _
+                For Each File As String In GetReadableFiles( _
         folders(n, 0), folders(n, 1), CStr(folders(n, 2)))
                     Try
                         fname = File

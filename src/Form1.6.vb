@@ -351,10 +351,11 @@ Partial Public Class Form1
 
         picWait.Visible = False
 
-        ' totalsize holds bytes until here and is replaced by whole megabytes. CInt rounds halves
-        ' to even, so 2,621,440 bytes (2.5 MB) shows as "2 MB", and Math.Round then has no
+        ' totalsize holds bytes until here, and i the bytes of CleanDownloads_Click and
+        ' CleanLogs_click, which XP shares; their sum is replaced by whole megabytes. CInt rounds
+        ' halves to even, so 2,621,440 bytes (2.5 MB) shows as "2 MB", and Math.Round then has no
         ' decimals left to round.
-        totalsize = CInt(totalsize / 1024 / 1024)
+        totalsize = CInt((totalsize + i) / 1024 / 1024)
         lblDone.Text = Math.Round(totalsize, 2) & " MB is deleted"
 
     End Sub
@@ -410,7 +411,7 @@ Partial Public Class Form1
 
         ' SpecialDirectories.Temp is the current user's temp folder. Only .txt files are taken
         ' from it here; no directory check is made first.
-        For Each aFile In My.Computer.FileSystem.GetFiles(My.Computer.FileSystem.SpecialDirectories.Temp, FileIO.SearchOption.SearchAllSubDirectories, "*.txt")
+        For Each aFile In GetReadableFiles(My.Computer.FileSystem.SpecialDirectories.Temp, FileIO.SearchOption.SearchAllSubDirectories, "*.txt")
 
             Try
 
@@ -454,7 +455,7 @@ Partial Public Class Form1
 
         ' The user folder name comes from My.Settings.Name, not from the logged-on account.
         If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\") Then
-            For Each afile In My.Computer.FileSystem.GetFiles( _
+            For Each afile In GetReadableFiles( _
         Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\", FileIO.SearchOption.SearchAllSubDirectories, "*.tmp")
                 Try
                     fname = afile
@@ -475,7 +476,7 @@ Partial Public Class Form1
             Next
         End If
         If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\") Then
-            For Each afile In My.Computer.FileSystem.GetFiles( _
+            For Each afile In GetReadableFiles( _
         Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\", FileIO.SearchOption.SearchAllSubDirectories, "*.log")
                 Try
                     fname = afile
@@ -496,7 +497,7 @@ Partial Public Class Form1
             Next
         End If
         If My.Computer.FileSystem.DirectoryExists(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\") Then
-            For Each afile In My.Computer.FileSystem.GetFiles( _
+            For Each afile In GetReadableFiles( _
         Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Temp\", FileIO.SearchOption.SearchAllSubDirectories, "*.txt")
                 Try
                     fname = afile
@@ -524,7 +525,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub CleanFolderOther(ByVal folder As String, ByVal pattern As String)
         If My.Computer.FileSystem.DirectoryExists(folder) Then
-            For Each afile In My.Computer.FileSystem.GetFiles(folder, FileIO.SearchOption.SearchAllSubDirectories, pattern)
+            For Each afile In GetReadableFiles(folder, FileIO.SearchOption.SearchAllSubDirectories, pattern)
                 Try
                     fname = afile
                     fln = FileLen(Trim(fname))
@@ -543,6 +544,26 @@ Partial Public Class Form1
         End If
     End Sub
 
+    ''' <summary>
+    ''' GetFiles, but a folder or subfolder that cannot be read puts its error in lstLog and is
+    ''' skipped, so the rest of the search and the folders after it still run.
+    ''' </summary>
+    Private Function GetReadableFiles(ByVal folder As String, ByVal depth As FileIO.SearchOption, ByVal pattern As String) As List(Of String)
+        Dim found As New List(Of String)
+        Try
+            found.AddRange(My.Computer.FileSystem.GetFiles(folder, FileIO.SearchOption.SearchTopLevelOnly, pattern))
+            If depth = FileIO.SearchOption.SearchAllSubDirectories Then
+                For Each subfolder In My.Computer.FileSystem.GetDirectories(folder)
+                    found.AddRange(GetReadableFiles(subfolder, depth, pattern))
+                Next
+            End If
+        Catch ex As Exception
+            Exception = ex.Message()
+            lstLog.Items.Add(Exception)
+        End Try
+        Return found
+    End Function
+
     ' The folders and patterns below are those that ScanOther lists for each category.
     Private Sub CleanAppOther()
         CleanFolderOther(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\", "*log8.txt")
@@ -550,7 +571,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub CleanCookOther()
-        CleanFolderOther(Drive & "\Users\" & My.Settings.Name & "\AppData\Local\Roaming\Microsoft\Windows\Cookies\", "*.txt")
+        CleanFolderOther(Drive & "\Users\" & My.Settings.Name & "\AppData\Roaming\Microsoft\Windows\Cookies\", "*.txt")
     End Sub
 
     Private Sub CleanRecentOther()

@@ -11,6 +11,7 @@ Public Class Form1Tests
     Private ReadOnly id As String = Guid.NewGuid().ToString("N")
     Private ReadOnly drive As String
     Private ReadOnly messages As New List(Of String)
+    Private ReadOnly locked As New List(Of String)
     Private form As Form1
 
     Public Sub New()
@@ -23,6 +24,9 @@ Public Class Form1Tests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If form IsNot Nothing Then form.Close()
+        For Each folder In locked
+            Process.Start("chmod", "700 """ & folder & """").WaitForExit()
+        Next
     End Sub
 
     ' A loaded form whose system drive is the scratch drive, as Form1_Load sets Drive and Path.
@@ -61,6 +65,14 @@ Public Class Form1Tests
         Return files
     End Function
 
+    ' Makes folder, with a file in it, that the test host cannot read (as root, tests/run.sh takes
+    ' away root's right to read any folder).
+    Private Sub Lock(ByVal folder As String)
+        MakeFiles(folder & "/hidden.log")
+        Process.Start("chmod", "000 """ & folder & """").WaitForExit()
+        locked.Add(folder)
+    End Sub
+
     Private Function Listed() As String
         Return String.Join(vbLf, form.lstLog.Items.Cast(Of String)())
     End Function
@@ -72,20 +84,23 @@ Public Class Form1Tests
         Next
     End Sub
 
-    ' One file or more for each category but the recycle bin, in the layout after XP.
+    ' One file or more for each category but the recycle bin, in the layout after XP, and a folder
+    ' that cannot be read in the temp folder and in AppData\Local.
     Private Function OtherLayout() As Dictionary(Of String, String())
         Dim local = drive & "Users/" & user & "/AppData/Local/"
         Dim roaming = drive & "Users/" & user & "/AppData/Roaming/Microsoft/"
         Directory.CreateDirectory(drive & "Documents and Settings/" & user)
+        Lock(Path.GetTempPath() & id & "/locked")
+        Lock(local & "locked")
         Return New Dictionary(Of String, String()) From {
-            {"Tmp", MakeFiles(drive & "temp/a.log", drive & "temp/sub/b.txt", drive & "temp/c.tmp", Path.GetTempPath() & id & "/d.txt", local & "Temp/e.tmp")},
+            {"Tmp", MakeFiles(drive & "temp/a.log", drive & "temp/sub/b.txt", drive & "temp/c.tmp", Path.GetTempPath() & id & "/d.txt", local & "Temp/e.tmp", local & "Temp/f.log")},
             {"App", MakeFiles(local & "Vendor/app.log", local & "Vendor/setuplog8.txt")},
             {"Down", MakeFiles(home & "/Downloads/" & id & "/setup.zip")},
             {"Rec", MakeFiles(roaming & "Windows/Recent/letter.lnk")},
             {"Off", MakeFiles(roaming & "Office/Recent/sheet.lnk")},
             {"Log", MakeFiles(drive & "Program Files/Tool/tool.log", drive & "Program Files/Tool/changelog.txt")},
             {"Web", MakeFiles(local & "Microsoft/Windows/Temporary Internet Files/page.htm")},
-            {"Cook", MakeFiles(local & "Roaming/Microsoft/Windows/Cookies/user@site.txt")}}
+            {"Cook", MakeFiles(roaming & "Windows/Cookies/user@site.txt")}}
     End Function
 
     Private Function TrashFiles() As String()
@@ -130,6 +145,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub CleanDeletesAndListsTheCheckedCategoriesAndKeepsTheOthers()
         Dim layout = OtherLayout()
+        File.WriteAllBytes(layout("Down")(0), New Byte(1048575) {})
         Dim trash = TrashFiles()
         LoadForm()
         form.clnAll.Checked = True
@@ -144,7 +160,12 @@ Public Class Form1Tests
         Assert.False(form.picBin.Visible)
         Assert.All(trash, Sub(f) Assert.True(File.Exists(f)))
         Assert.Equal({"Clean Compleet"}, messages)
-        Assert.Equal("0 MB is deleted", form.lblDone.Text)
+        Assert.Equal("1 MB is deleted", form.lblDone.Text)
+
+        ' A second clean counts its own files alone.
+        File.WriteAllBytes(home & "/Downloads/" & id & "/again.zip", New Byte(1048575) {})
+        Answer(AddressOf form.cmdClean.PerformClick)
+        Assert.Equal("1 MB is deleted", form.lblDone.Text)
     End Sub
 
     <Fact>
@@ -204,12 +225,17 @@ Public Class Form1Tests
         Dim files = OtherLayout().Where(Function(c) c.Key <> "Web").SelectMany(Function(c) c.Value).ToArray()
         LoadForm()
         Answer(AddressOf form.cmdScan.PerformClick)
+        Dim total = form.lblDone.Text
+        Answer(AddressOf form.cmdScan.PerformClick)
 
         For Each f In files
             Assert.Contains(Path.GetFileName(f) & "   Size :", Listed())
             Assert.True(File.Exists(f), f)
         Next
+        ' Local\Temp lies in AppData\Local, which is scanned too: its log counts once.
+        Assert.Single(form.lstLog.Items.Cast(Of String)(), Function(line) line.Contains("f.log   Size :"))
         Assert.EndsWith(" can be deleted", form.lblDone.Text)
+        Assert.Equal(total, form.lblDone.Text)
         Assert.True(form.cmdLog.Visible)
     End Sub
 
@@ -225,8 +251,10 @@ Public Class Form1Tests
         Assert.Equal({"Log saved to " & home & "\CleanMe Log.txt"}, messages)
     End Sub
 
-    ' The XP layout: Documents and Settings, WINDOWS and All Users' Application Data.
+    ' The XP layout: Documents and Settings, WINDOWS and All Users' Application Data, and a folder
+    ' that cannot be read in the temp folder.
     Private Function XpFiles() As String()
+        Lock(Path.GetTempPath() & id & "/locked")
         Dim profile = drive & "Documents and Settings/" & user & "/"
         Dim appData = drive & "Documents and Settings/All Users/Application Data/"
         Return MakeFiles(drive & "WINDOWS/setupapi.log", drive & "WINDOWS/Debug/UserMode/userenv.log",

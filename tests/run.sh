@@ -7,4 +7,8 @@ dotnet build
 scratch=$(mktemp -d)
 mkdir "$scratch/home" "$scratch/tmp"
 touch "$scratch/home/.scratch-home"
-env -u XDG_DATA_HOME HOME="$scratch/home" TMPDIR="$scratch/tmp" MONO_IOMAP=all xvfb-run -a dotnet test --no-build
+# As root, the tests run without root's right to read any folder, so a folder they make unreadable
+# stays so.
+asuser=()
+[ "$(id -u)" = 0 ] && asuser=(setpriv --bounding-set=-dac_override,-dac_read_search)
+env -u XDG_DATA_HOME HOME="$scratch/home" TMPDIR="$scratch/tmp" MONO_IOMAP=all "${asuser[@]}" xvfb-run -a dotnet test --no-build
