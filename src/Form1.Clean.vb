@@ -203,9 +203,7 @@ Partial Public Class Form1
             ' The form's window handle is passed as an Integer to the shell call that empties the
             ' recycle bin.
             If clnBin.Checked = True Then
-                Dim intCheck As Object
-                Dim intResult As Integer = DefInstance.Handle.ToInt32
-                intCheck = SHEmptyRecycleBin(intResult, "", 2)
+                SHEmptyRecycleBin(DefInstance.Handle.ToInt32, "", SHERB_NOPROGRESSUI)
                 doBin = True
                 picBin.Visible = True
             Else

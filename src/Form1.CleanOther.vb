@@ -336,8 +336,7 @@ Partial Public Class Form1
 
             If clnBin.Checked = True Then
                 ' The form handle is passed as the owner window for the shell call.
-                Dim FHandle As Integer = DefInstance.Handle.ToInt32
-                SHEmptyRecycleBin(FHandle, "", 2)
+                SHEmptyRecycleBin(DefInstance.Handle.ToInt32, "", SHERB_NOPROGRESSUI)
                 selectBin = True
                 picBin.Visible = True
             Else
