@@ -350,7 +350,7 @@ Partial Public Class Form1
         For n As Integer = 0 To folders.GetUpperBound(0)
             If My.Computer.FileSystem.DirectoryExists(folders(n, 0)) Then
                 For Each File As String In GetReadableFiles( _
-        folders(n, 0), folders(n, 1), CStr(folders(n, 2)))
+        folders(n, 0), folders(n, 1), folders(n, 2))
                     Try
                         fname = File
                         fln = FileLen(Trim(fname))
