@@ -59,8 +59,8 @@ Partial Public Class Form1
                 Catch ex As Exception
                     ' Only the exception message goes to the list, not the path of the file that
                     ' failed.
-                    Exception = ex.Message()
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message()
+                    lstLog.Items.Add(errorMessage)
 
                 End Try
             Next
@@ -82,8 +82,8 @@ Partial Public Class Form1
                     totalsize = totalsize + fln
 
                 Catch ex As Exception
-                    Exception = ex.Message()
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message()
+                    lstLog.Items.Add(errorMessage)
 
                 End Try
             Next
@@ -105,8 +105,8 @@ Partial Public Class Form1
                     totalsize = totalsize + fln
 
                 Catch ex As Exception
-                    Exception = ex.Message()
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message()
+                    lstLog.Items.Add(errorMessage)
 
                 End Try
             Next
@@ -128,8 +128,8 @@ Partial Public Class Form1
                     File.Delete(aFile)
                     totalsize = totalsize + fln
                 Catch ex As Exception
-                    Exception = ex.Message()
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message()
+                    lstLog.Items.Add(errorMessage)
 
                 End Try
             Next
@@ -377,8 +377,8 @@ Partial Public Class Form1
                     totalsize = totalsize + fln
 
                 Catch ex As Exception
-                    Exception = ex.Message()
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message()
+                    lstLog.Items.Add(errorMessage)
 
 
                 End Try
@@ -399,8 +399,8 @@ Partial Public Class Form1
                     totalsize = totalsize + fln
 
                 Catch ex As Exception
-                    Exception = ex.Message()
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message()
+                    lstLog.Items.Add(errorMessage)
 
 
                 End Try
@@ -424,8 +424,8 @@ Partial Public Class Form1
                 totalsize = totalsize + fln
 
             Catch ex As Exception
-                Exception = ex.Message()
-                lstLog.Items.Add(Exception)
+                errorMessage = ex.Message()
+                lstLog.Items.Add(errorMessage)
 
 
             End Try
@@ -444,8 +444,8 @@ Partial Public Class Form1
                     totalsize = totalsize + fln
 
                 Catch ex As Exception
-                    Exception = ex.Message()
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message()
+                    lstLog.Items.Add(errorMessage)
 
 
                 End Try
@@ -467,8 +467,8 @@ Partial Public Class Form1
                     totalsize = totalsize + fln
 
                 Catch ex As Exception
-                    Exception = ex.Message()
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message()
+                    lstLog.Items.Add(errorMessage)
 
 
                 End Try
@@ -488,8 +488,8 @@ Partial Public Class Form1
                     totalsize = totalsize + fln
 
                 Catch ex As Exception
-                    Exception = ex.Message()
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message()
+                    lstLog.Items.Add(errorMessage)
 
 
                 End Try
@@ -509,8 +509,8 @@ Partial Public Class Form1
                     totalsize = totalsize + fln
 
                 Catch ex As Exception
-                    Exception = ex.Message()
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message()
+                    lstLog.Items.Add(errorMessage)
 
 
                 End Try
@@ -536,8 +536,8 @@ Partial Public Class Form1
                     totalsize = totalsize + fln
 
                 Catch ex As Exception
-                    Exception = ex.Message()
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message()
+                    lstLog.Items.Add(errorMessage)
                 End Try
             Next
         End If
@@ -557,8 +557,8 @@ Partial Public Class Form1
                 Next
             End If
         Catch ex As Exception
-            Exception = ex.Message()
-            lstLog.Items.Add(Exception)
+            errorMessage = ex.Message()
+            lstLog.Items.Add(errorMessage)
         End Try
         Return found
     End Function

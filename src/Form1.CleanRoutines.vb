@@ -31,8 +31,8 @@ Partial Public Class Form1
                 File.Delete(foundfile)
                 i = i + fln
             Catch ex As System.Exception
-                Exception = ex.Message
-                lstLog.Items.Add(Exception)
+                errorMessage = ex.Message
+                lstLog.Items.Add(errorMessage)
             End Try
         Next
 
@@ -46,8 +46,8 @@ Partial Public Class Form1
                 File.Delete(foundfile)
                 i = i + fln
             Catch ex As System.Exception
-                Exception = ex.Message
-                lstLog.Items.Add(Exception)
+                errorMessage = ex.Message
+                lstLog.Items.Add(errorMessage)
             End Try
         Next
 
@@ -83,8 +83,8 @@ Partial Public Class Form1
                     File.Delete(foundfile)
                     i = i + fln
                 Catch ex As System.Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                 End Try
             Next
         End If
@@ -148,8 +148,8 @@ Partial Public Class Form1
                 File.Delete(foundfile)
                 i = i + fln
             Catch ex As System.Exception
-                Exception = ex.Message
-                lstLog.Items.Add(Exception)
+                errorMessage = ex.Message
+                lstLog.Items.Add(errorMessage)
             End Try
         Next
 
@@ -164,8 +164,8 @@ Partial Public Class Form1
                 File.Delete(foundfile)
                 i = i + fln
             Catch ex As System.Exception
-                Exception = ex.Message
-                lstLog.Items.Add(Exception)
+                errorMessage = ex.Message
+                lstLog.Items.Add(errorMessage)
             End Try
         Next
 
@@ -179,8 +179,8 @@ Partial Public Class Form1
                 File.Delete(foundfile)
                 i = i + fln
             Catch ex As System.Exception
-                Exception = ex.Message
-                lstLog.Items.Add(Exception)
+                errorMessage = ex.Message
+                lstLog.Items.Add(errorMessage)
             End Try
         Next
 
@@ -196,8 +196,8 @@ Partial Public Class Form1
                 File.Delete(foundfile)
                 i = i + fln
             Catch ex As System.Exception
-                Exception = ex.Message
-                lstLog.Items.Add(Exception)
+                errorMessage = ex.Message
+                lstLog.Items.Add(errorMessage)
             End Try
         Next
     End Sub
@@ -243,8 +243,8 @@ Partial Public Class Form1
                     File.Delete(foundfile)
                     i = i + fln
                 Catch ex As System.Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                 End Try
             Next
 
@@ -266,9 +266,9 @@ Partial Public Class Form1
                 i = i + fln
             Catch ex As System.Exception
 
-                Exception = ex.Message
+                errorMessage = ex.Message
 
-                lstLog.Items.Add(Exception)
+                lstLog.Items.Add(errorMessage)
 
             End Try
         Next
@@ -287,8 +287,8 @@ Partial Public Class Form1
                     File.Delete(foundfile)
                     i = i + fln
                 Catch ex As System.Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                 End Try
             Next
 
@@ -310,8 +310,8 @@ Partial Public Class Form1
                 File.Delete(foundfile)
                 i = i + fln
             Catch ex As System.Exception
-                Exception = ex.Message
-                lstLog.Items.Add(Exception)
+                errorMessage = ex.Message
+                lstLog.Items.Add(errorMessage)
             End Try
         Next
     End Sub

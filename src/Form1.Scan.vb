@@ -37,8 +37,8 @@ Partial Public Class Form1
                 Catch ex As Exception
                     ' On a failure the message goes to the list only, and the file is neither
                     ' written to Log nor counted in i.
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -58,8 +58,8 @@ Partial Public Class Form1
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
                 Catch ex As Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -78,8 +78,8 @@ Partial Public Class Form1
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
                 Catch ex As Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -98,8 +98,8 @@ Partial Public Class Form1
                 Log = Log & vbNewLine & File & "   Size :      " & result
                 i = i + fln
             Catch ex As Exception
-                Exception = ex.Message
-                lstLog.Items.Add(Exception)
+                errorMessage = ex.Message
+                lstLog.Items.Add(errorMessage)
                 Continue For
             End Try
         Next
@@ -116,8 +116,8 @@ Partial Public Class Form1
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
                 Catch ex As Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -135,8 +135,8 @@ Partial Public Class Form1
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
                 Catch ex As Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -154,8 +154,8 @@ Partial Public Class Form1
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
                 Catch ex As Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -173,8 +173,8 @@ Partial Public Class Form1
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
                 Catch ex As Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -192,8 +192,8 @@ Partial Public Class Form1
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
                 Catch ex As Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -214,8 +214,8 @@ Partial Public Class Form1
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
                 Catch ex As Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -234,8 +234,8 @@ Partial Public Class Form1
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
                 Catch ex As Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -253,8 +253,8 @@ Partial Public Class Form1
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
                 Catch ex As Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -272,8 +272,8 @@ Partial Public Class Form1
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
                 Catch ex As Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -291,8 +291,8 @@ Partial Public Class Form1
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
                 Catch ex As Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -310,8 +310,8 @@ Partial Public Class Form1
                     Log = Log & vbNewLine & File & "   Size :      " & result
                     i = i + fln
                 Catch ex As Exception
-                    Exception = ex.Message
-                    lstLog.Items.Add(Exception)
+                    errorMessage = ex.Message
+                    lstLog.Items.Add(errorMessage)
                     Continue For
                 End Try
             Next
@@ -359,8 +359,8 @@ Partial Public Class Form1
                         Log = Log & vbNewLine & File & "   Size :      " & result
                         i = i + fln
                     Catch ex As Exception
-                        Exception = ex.Message
-                        lstLog.Items.Add(Exception)
+                        errorMessage = ex.Message
+                        lstLog.Items.Add(errorMessage)
                         Continue For
                     End Try
                 Next

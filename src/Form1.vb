@@ -23,7 +23,7 @@ Partial Public Class Form1
     Dim totalsize As Integer
     Dim Log As String
     Dim logsave As String
-    Dim Exception As String
+    Dim errorMessage As String
     ''' <summary>
     ''' This is evaluated once, when the form instance is created. Later changes to the Documents
     ''' folder are not seen.
