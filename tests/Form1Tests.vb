@@ -281,11 +281,13 @@ Public Class Form1Tests
     <Fact>
     Public Sub CleanOnXpDeletesEveryCategory()
         Dim files = XpFiles()
+        Dim trash = TrashFiles()
         LoadForm()
         form.clnAll.Checked = True
         Invoke("Clean")
 
         AssertListedAndGone(files)
+        Assert.All(trash, Sub(f) Assert.False(File.Exists(f)))
         Assert.All(Pictures(""), Sub(p) Assert.True(p.Visible))
         Assert.Equal({"Clean Compleet"}, messages)
     End Sub
